@@ -27,8 +27,8 @@ Public Class Form1
 
         ' Under Mono a grid shows no columns if it is bound before its BindingSource has a
         ' DataSource, and a BindingSource whose empty list is replaced throws, so new ones are
-        ' made for each file, once its lists are read. A child follows its parent only when its
-        ' DataSource is set before its DataMember.
+        ' made for each file, once its lists are read. A child made with the BindingSource(DataSource,
+        ' DataMember) constructor does not follow its parent there, so both are set as properties.
         Dim bsPuntos As New BindingSource With {.DataSource = objPuntos.Puntos}
         Dim bsTracks As New BindingSource With {.DataSource = objTracks.Tracks}
         Dim bsFields As New BindingSource With {.DataSource = bsPuntos, .DataMember = "Fields"}
