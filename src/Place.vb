@@ -117,14 +117,14 @@ Public Class Place
 
     Public Sub New(ByVal NodoXML As Xml.XmlNode)
 
-        ' A bad timestamp is only reported. Fecha then keeps its default DateTime.MinValue, and
-        ' loading of the place goes on.
+        ' A bad or missing timestamp is only reported. Fecha then keeps its default DateTime.MinValue,
+        ' and loading of the place goes on.
         Try
             ' Dashes become slashes so dash- or slash-separated dates both match the day-first
             ' dd/MM/yyyy pattern.
             m_datFecha = Date.ParseExact(NodoXML.SelectSingleNode("timestamp").InnerText.Replace("-", "/"), "dd/MM/yyyy HH:mm:ss", New System.Globalization.CultureInfo("es-ES"), System.Globalization.DateTimeStyles.None)
         Catch ex As Exception
-            MsgBox(ex.Message & vbNewLine & "Error en nodo <timestamp>. Valor:" & NodoXML.SelectSingleNode("timestamp").InnerText)
+            MsgBox(ex.Message & vbNewLine & "Error en nodo <timestamp>. Valor:" & NodoXML.SelectSingleNode("timestamp")?.InnerText)
         End Try
 
         ' Numbers are read with es-ES rules, where the comma is the decimal mark: "-3,7038" gives

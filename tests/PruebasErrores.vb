@@ -1,6 +1,5 @@
 ''' <summary>
-''' The rules and error paths that reading a survey rests on. Place's bad-timestamp path is left
-''' out: its MsgBox is modal and would block the run.
+''' The rules and error paths that reading a survey rests on.
 ''' </summary>
 Public Class PruebasErrores
 
@@ -19,6 +18,16 @@ Public Class PruebasErrores
         Dim strMalo As String = strBueno.Replace("<accuracy>5</accuracy>", "")
         Assert.Single(New ListaPuntos(Nodo("<survey><places>" & strBueno & "</places></survey>")).Puntos)
         Assert.Throws(Of NullReferenceException)(Function() New ListaPuntos(Nodo("<survey><places>" & strBueno & strMalo & "</places></survey>")))
+    End Sub
+
+    <Fact>
+    Public Sub UnPuntoSinFechaSeAvisaYSeLista()
+        ' A timer that ticks inside the modal loop closes the report's MsgBox.
+        Using tmrCerrar As New Timer With {.Interval = 500}
+            AddHandler tmrCerrar.Tick, Sub() Application.OpenForms.OfType(Of Form).FirstOrDefault(Function(objForm) objForm.Modal)?.Close()
+            tmrCerrar.Start()
+            Assert.Equal(Date.MinValue, New Place(Nodo("<place><location>" & String.Format(LOCALIZACION, "40,4") & "</location></place>")).Fecha)
+        End Using
     End Sub
 
     <Fact>
