@@ -1,6 +1,3 @@
-' The window and MsgBox tests share one WinForms driver, so the tests run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Each job read from the sample survey as the program reads it: an XmlDocument loaded from the
 ''' file, its DocumentElement handed to ListaPuntos, ListaTracks or Form1.Cargar.

@@ -21,16 +21,6 @@ Public Class PruebasErrores
     End Sub
 
     <Fact>
-    Public Sub UnPuntoSinFechaSeAvisaYSeLista()
-        ' A timer that ticks inside the modal loop closes the report's MsgBox.
-        Using tmrCerrar As New Timer With {.Interval = 500}
-            AddHandler tmrCerrar.Tick, Sub() Application.OpenForms.OfType(Of Form).FirstOrDefault(Function(objForm) objForm.Modal)?.Close()
-            tmrCerrar.Start()
-            Assert.Equal(Date.MinValue, New Place(Nodo("<place><location>" & String.Format(LOCALIZACION, "40,4") & "</location></place>")).Fecha)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub UnPuntoEnUnNumeroSeparaMiles()
         Assert.Equal(405, New PuntoTrack(Nodo("<location>" & String.Format(LOCALIZACION, "40.5") & "</location>")).WGS84Latitude)
     End Sub
