@@ -1,11 +1,11 @@
 Public Class ListaTracks
 
-    Private m_objTracks As List(Of BraviNia.Track)
-    Public Property Tracks() As List(Of BraviNia.Track)
+    Private m_objTracks As List(Of Track)
+    Public Property Tracks() As List(Of Track)
         Get
             Return m_objTracks
         End Get
-        Set(ByVal value As List(Of BraviNia.Track))
+        Set(ByVal value As List(Of Track))
             m_objTracks = value
         End Set
     End Property
@@ -15,15 +15,15 @@ Public Class ListaTracks
     ''' nodes the list is empty, never Nothing.
     ''' </summary>
     Public Sub New(ByVal NodoXML As Xml.XmlNode)
-        Dim __Nodos As Xml.XmlNodeList = NodoXML.SelectNodes("tracks/track")
+        Dim objNodos As Xml.XmlNodeList = NodoXML.SelectNodes("tracks/track")
 
-        Dim lstTemp As New List(Of Track)
-        For i As Integer = 0 To __Nodos.Count - 1
-            Dim objTemp As New Track(__Nodos.Item(i))
-            lstTemp.Add(objTemp)
-            objTemp = Nothing
+        Dim objListaTracks As New List(Of Track)
+        For i As Integer = 0 To objNodos.Count - 1
+            Dim objTrack As New Track(objNodos.Item(i))
+            objListaTracks.Add(objTrack)
+            objTrack = Nothing
         Next
-        Me.m_objTracks = lstTemp
+        Me.m_objTracks = objListaTracks
 
     End Sub
 

@@ -43,17 +43,17 @@ Public Class Track
 
 
         ' Points keep document order. A track with no locations gets an empty list.
-        Dim __Nodos As Xml.XmlNodeList = NodoXML.SelectNodes("locations/location")
+        Dim objNodos As Xml.XmlNodeList = NodoXML.SelectNodes("locations/location")
 
-        Dim lstTemp As New List(Of PuntoTrack)
-        For i As Integer = 0 To __Nodos.Count - 1
-            Dim objTemp As New PuntoTrack(__Nodos.Item(i))
-            lstTemp.Add(objTemp)
+        Dim objListaPuntos As New List(Of PuntoTrack)
+        For i As Integer = 0 To objNodos.Count - 1
+            Dim objPunto As New PuntoTrack(objNodos.Item(i))
+            objListaPuntos.Add(objPunto)
 
-            objTemp = Nothing
+            objPunto = Nothing
         Next
 
-        Me.m_objPuntos = lstTemp
+        Me.m_objPuntos = objListaPuntos
 
     End Sub
 #End Region
