@@ -19,12 +19,12 @@ Public Class ListaPuntos
 
         Dim objNodos As Xml.XmlNodeList = NodoXML.SelectNodes("places/place")
         Dim objListaPlaces As New List(Of Place)
-        Dim obePlace As Place
+        Dim objPlace As Place
 
         For Contador As Integer = 0 To objNodos.Count - 1
-            obePlace = New Place(objNodos.Item(Contador))
-            objListaPlaces.Add(obePlace)
-            obePlace = Nothing
+            objPlace = New Place(objNodos.Item(Contador))
+            objListaPlaces.Add(objPlace)
+            objPlace = Nothing
         Next
 
         m_objPlaces = objListaPlaces
