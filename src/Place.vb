@@ -130,17 +130,17 @@ Public Class Place
         ' Numbers are read with es-ES rules, where the comma is the decimal mark: "-3,7038" gives
         ' -3.7038, and a dot is taken as a thousands separator. A missing or unparsable node
         ' throws, aborting this place.
-        m_dblWGS84Latitude = Convert.ToDouble(Convert.ToDecimal(NodoXML.SelectSingleNode("location/latitude").InnerText, New System.Globalization.CultureInfo("es-ES")))
-        m_dblWGS84Longitude = Convert.ToDouble(Convert.ToDecimal(NodoXML.SelectSingleNode("location/longitude").InnerText, New System.Globalization.CultureInfo("es-ES")))
-        m_dblWGS84Altitude = Convert.ToDouble(Convert.ToDecimal(NodoXML.SelectSingleNode("location/altitude").InnerText, New System.Globalization.CultureInfo("es-ES")))
-        m_dblAccuracy = Convert.ToDouble(Convert.ToDecimal(NodoXML.SelectSingleNode("location/accuracy").InnerText, New System.Globalization.CultureInfo("es-ES")))
+        m_dblWGS84Latitude = Convert.ToDecimal(NodoXML.SelectSingleNode("location/latitude").InnerText, New System.Globalization.CultureInfo("es-ES"))
+        m_dblWGS84Longitude = Convert.ToDecimal(NodoXML.SelectSingleNode("location/longitude").InnerText, New System.Globalization.CultureInfo("es-ES"))
+        m_dblWGS84Altitude = Convert.ToDecimal(NodoXML.SelectSingleNode("location/altitude").InnerText, New System.Globalization.CultureInfo("es-ES"))
+        m_dblAccuracy = Convert.ToDecimal(NodoXML.SelectSingleNode("location/accuracy").InnerText, New System.Globalization.CultureInfo("es-ES"))
 
         ' User coordinates are kept apart from the WGS84 values above; no conversion between them
         ' happens here.
-        m_dblLatitude = Convert.ToDouble(Convert.ToDecimal(NodoXML.SelectSingleNode("location/user-coordinates/latitude").InnerText, New System.Globalization.CultureInfo("es-ES")))
-        m_dblLongitude = Convert.ToDouble(Convert.ToDecimal(NodoXML.SelectSingleNode("location/user-coordinates/longitude").InnerText, New System.Globalization.CultureInfo("es-ES")))
+        m_dblLatitude = Convert.ToDecimal(NodoXML.SelectSingleNode("location/user-coordinates/latitude").InnerText, New System.Globalization.CultureInfo("es-ES"))
+        m_dblLongitude = Convert.ToDecimal(NodoXML.SelectSingleNode("location/user-coordinates/longitude").InnerText, New System.Globalization.CultureInfo("es-ES"))
         ' wkid must be numeric text, or the conversion throws.
-        m_lngWKID = CType(NodoXML.SelectSingleNode("location/user-coordinates/wkid").InnerText, Long)
+        m_lngWKID = NodoXML.SelectSingleNode("location/user-coordinates/wkid").InnerText
 
         ' Fields
         Dim objNodos As Xml.XmlNodeList = NodoXML.SelectNodes("fields/field")
